@@ -82,7 +82,7 @@ Public Class frmDownloader
                                 'GIF
                                 strEXT = ".gif"
                             End If
-                            If strFileType.StartsWith("") = True Then
+                            If strFileType.StartsWith(Chr(10)) = True Then
                                 'PCX
                                 strEXT = ".pcx"
                             End If

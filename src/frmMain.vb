@@ -845,7 +845,7 @@ Public Class frmMain
         btnBack.Refresh()
     End Sub
 
-    Private Sub btnBack_Click(sender As System.Object, e As System.EventArgs) Handles btnBack.Click
+    Private Sub btnBack_Click(sender As System.Object, e As System.EventArgs) Handles btnBack.Click, PreviousMToolStripMenuItem.Click
         Dim strTemp As String = ""
         strTemp = GetFromHistory()
         If strTemp <> "" Then
@@ -944,7 +944,7 @@ Public Class frmMain
     End Sub
 
     Private Sub NewWindowToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles NewWindowToolStripMenuItem.Click
-        Call RunApp(Process.GetCurrentProcess.MainModule.FileName, "")
+        Call RunApp(Assembly.GetExecutingAssembly.Location, "")
     End Sub
 
     Private Sub ExitToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles ExitToolStripMenuItem.Click
