@@ -1,0 +1,89 @@
+''' <summary>Bookmarks: add, its rules, the menu and manage (issue 4).</summary>
+Public Class BookmarkTests
+
+    Sub AddBookmark(strTitle As String, Optional strURL As String = Nothing, Optional strButton As String = "Add")
+        Using answer As New DialogAnswerer(Sub(frm)
+                                               frmAddBookmark.txtTitle.Text = strTitle
+                                               If strURL IsNot Nothing Then frmAddBookmark.txtURL.Text = strURL
+                                               ClickButton(frm, strButton)
+                                           End Sub)
+            frmMain.BookmarksToolStripMenuItem.DropDownItems(0).PerformClick()
+        End Using
+    End Sub
+
+    <Fact>
+    Sub AddedBookmarksAreSavedSortedShownInTheMenuAndOpenTheirPage()
+        Using server As GopherServer = StartSite()
+            OnUI(Sub()
+                     frmMain.SaveBookmarkFile("")
+                     frmMain.ParseAddressBar(server.Url & "/", True)
+                     AddBookmark("Zeta")
+                     ClickItem(ItemIndex("Docs"))
+                     Dim strProposed As String = ""
+                     Using answer As New DialogAnswerer(Sub(frm)
+                                                            strProposed = frmAddBookmark.txtTitle.Text
+                                                            ClickButton(frm, "Add")
+                                                        End Sub)
+                         frmMain.BookmarksToolStripMenuItem.DropDownItems(0).PerformClick()
+                     End Using
+                     Assert.Equal("Docs", strProposed)
+                     Assert.Equal("Docs" & vbTab & server.Url & "/docs" & vbCrLf & "Zeta" & vbTab & server.Url & "/" & vbCrLf, frmMain.LoadBookmarkFile)
+                     Assert.Equal("Zeta", frmMain.BookmarksToolStripMenuItem.DropDownItems(4).Text)
+
+                     frmMain.BookmarksToolStripMenuItem.DropDownItems(4).PerformClick()
+                     Assert.Equal("/", server.Requests.Last)
+                     Assert.Equal(server.Url & "/", frmMain.txtAddress.Text)
+                 End Sub)
+        End Using
+    End Sub
+
+    <Fact>
+    Sub AddBookmarkRefusesBadAndDuplicateBookmarksAndCutsLongTitles()
+        Using server As GopherServer = StartSite()
+            OnUI(Sub()
+                     frmMain.SaveBookmarkFile("")
+                     frmMain.ParseAddressBar(server.Url & "/docs", True)
+                     AddBookmark("   ")
+                     AddBookmark("Web", "http://example.org/")
+                     AddBookmark("Cancelled", strButton:="Cancel")
+                     Assert.Equal("", frmMain.LoadBookmarkFile)
+
+                     AddBookmark(New String("a"c, 80))
+                     Dim strSaved As String = New String("a"c, 76) & "..." & vbTab & server.Url & "/docs" & vbCrLf
+                     Assert.Equal(strSaved, frmMain.LoadBookmarkFile)
+                     AddBookmark(New String("A"c, 80))
+                     AddBookmark("Again", strButton:="Cancel")
+                     Assert.Equal(strSaved, frmMain.LoadBookmarkFile)
+                 End Sub)
+        End Using
+    End Sub
+
+    <Fact>
+    Sub ManageBookmarksEditsAndDeletesAndTheMenuFollows()
+        Using server As GopherServer = StartSite()
+            OnUI(Sub()
+                     frmMain.SaveBookmarkFile("Alpha" & vbTab & server.Url & "/docs" & vbCrLf & "Beta" & vbTab & server.Url & "/" & vbCrLf)
+                     Dim strEditing As String = ""
+                     Using answer As New DialogAnswerer(Sub(frm)
+                                                            If frm Is frmManageBookmarks Then
+                                                                frmManageBookmarks.lstBookmarks.Items(1).Selected = True
+                                                                frmManageBookmarks.btnEdit.PerformClick()
+                                                                frmManageBookmarks.lstBookmarks.Items(1).Selected = True
+                                                                frmManageBookmarks.btnDelete.PerformClick()
+                                                            Else
+                                                                strEditing = frmAddBookmark.Text & "|" & frmAddBookmark.txtTitle.Text
+                                                                frmAddBookmark.txtTitle.Text = "Aardvark"
+                                                                ClickButton(frm, "Save")
+                                                            End If
+                                                        End Sub)
+                         frmMain.BookmarksToolStripMenuItem.DropDownItems(1).PerformClick()
+                     End Using
+                     Assert.Equal("Edit Bookmark|Beta", strEditing)
+                     Assert.Equal("Aardvark" & vbTab & server.Url & "/" & vbCrLf, frmMain.LoadBookmarkFile)
+                     Assert.Equal(4, frmMain.BookmarksToolStripMenuItem.DropDownItems.Count)
+                     Assert.Equal("Aardvark", frmMain.BookmarksToolStripMenuItem.DropDownItems(3).Text)
+                 End Sub)
+        End Using
+    End Sub
+
+End Class
