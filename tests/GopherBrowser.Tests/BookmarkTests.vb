@@ -1,7 +1,7 @@
 ''' <summary>Bookmarks: add, its rules, the menu and manage (issue 4).</summary>
 Public Class BookmarkTests
 
-    Sub AddBookmark(strTitle As String, Optional strURL As String = Nothing, Optional strButton As String = "Add")
+    Private Sub AddBookmark(strTitle As String, Optional strURL As String = Nothing, Optional strButton As String = "Add")
         Using answer As New DialogAnswerer(Sub(frm)
                                                frmAddBookmark.txtTitle.Text = strTitle
                                                If strURL IsNot Nothing Then frmAddBookmark.txtURL.Text = strURL
