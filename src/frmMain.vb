@@ -594,10 +594,7 @@ Public Class frmMain
                 Call FetchMenu(strServer, intPort, strRequest & vbTab & strParameter, False)
                 strLastLinkText = strDisplayText
             Case "8"
-                Dim myProcess As New Process
-                myProcess.StartInfo.FileName = "telnet://" & strServer & ":" & intPort.ToString
-                myProcess.StartInfo.UseShellExecute = True
-                myProcess.Start()
+                Call LaunchFile("telnet://" & strServer & ":" & intPort.ToString)
             Case "0", "g", "I", "p", "m", "s", "d", ":", ";", "<"
                 Call DownloadFile(strServer, intPort, strRequest, strType)
             Case "h"

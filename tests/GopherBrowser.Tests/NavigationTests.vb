@@ -104,6 +104,10 @@ Public Class NavigationTests
                      Assert.Equal(frmMain.lstMain.BackColor, viewer.TextBox1.BackColor)
                      viewer.Close()
 
+                     Using answer As New DialogAnswerer
+                         ClickItem(ItemIndex("Telnet"))
+                         Assert.Contains("telnet://127.0.0.1:23", answer.Seen.Single)
+                     End Using
                      Using answer As New DialogAnswerer(Sub(frm) SaveAs(frm, strSaved))
                          ClickItem(ItemIndex("Binary"))
                          Assert.Equal(2, answer.Seen.Count)
