@@ -1,15 +1,19 @@
 ''' <summary>Bookmarks: add, its rules, the menu and manage (issue 4).</summary>
 Public Class BookmarkTests
 
-    Private Sub AddBookmark(strTitle As String, Optional strURL As String = Nothing, Optional strButton As String = "Add")
+    ''' <summary>Adds a bookmark through the menu and returns the title that the dialog proposed.</summary>
+    Private Function AddBookmark(Optional strTitle As String = Nothing, Optional strURL As String = Nothing, Optional strButton As String = "Add") As String
+        Dim strProposed As String = ""
         Using answer As New DialogAnswerer(Sub(frm)
-                                               frmAddBookmark.txtTitle.Text = strTitle
+                                               strProposed = frmAddBookmark.txtTitle.Text
+                                               If strTitle IsNot Nothing Then frmAddBookmark.txtTitle.Text = strTitle
                                                If strURL IsNot Nothing Then frmAddBookmark.txtURL.Text = strURL
                                                ClickButton(frm, strButton)
                                            End Sub)
             frmMain.BookmarksToolStripMenuItem.DropDownItems(0).PerformClick()
         End Using
-    End Sub
+        Return strProposed
+    End Function
 
     <Fact>
     Sub AddedBookmarksAreSavedSortedShownInTheMenuAndOpenTheirPage()
@@ -19,14 +23,7 @@ Public Class BookmarkTests
                      frmMain.ParseAddressBar(server.Url & "/", True)
                      AddBookmark("Zeta")
                      ClickItem(ItemIndex("Docs"))
-                     Dim strProposed As String = ""
-                     Using answer As New DialogAnswerer(Sub(frm)
-                                                            strProposed = frmAddBookmark.txtTitle.Text
-                                                            ClickButton(frm, "Add")
-                                                        End Sub)
-                         frmMain.BookmarksToolStripMenuItem.DropDownItems(0).PerformClick()
-                     End Using
-                     Assert.Equal("Docs", strProposed)
+                     Assert.Equal("Docs", AddBookmark())
                      Assert.Equal("Docs" & vbTab & server.Url & "/docs" & vbCrLf & "Zeta" & vbTab & server.Url & "/" & vbCrLf, frmMain.LoadBookmarkFile)
                      Assert.Equal("Zeta", frmMain.BookmarksToolStripMenuItem.DropDownItems(4).Text)
 

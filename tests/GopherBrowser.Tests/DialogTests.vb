@@ -22,7 +22,7 @@ Public Class DialogTests
     <Fact>
     Sub LinkDetailsDownloadSavesTheItemAndDetailsFetchesItsGopherPlusText()
         Using server As GopherServer = StartSite()
-            Dim strSaved As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid.ToString & ".bin")
+            Dim strSaved As String = TempFile(".bin")
             OnUI(Sub()
                      frmMain.ParseAddressBar(server.Url & "/plus", True)
                      Using answer As New DialogAnswerer(Sub(frm)

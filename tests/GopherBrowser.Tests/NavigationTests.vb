@@ -1,5 +1,3 @@
-Imports System.Net
-
 ''' <summary>Opening addresses, searching, following and hovering items, and history (issue 7).</summary>
 Public Class NavigationTests
 
@@ -30,10 +28,7 @@ Public Class NavigationTests
 
     <Fact>
     Sub FailedConnectionKeepsThePageAndHistoryAndClearsTheAddress()
-        Dim closed As New Sockets.TcpListener(IPAddress.Loopback, 0)
-        closed.Start()
-        Dim strClosed As String = "gopher://127.0.0.1:" & DirectCast(closed.LocalEndpoint, IPEndPoint).Port & "/"
-        closed.Stop()
+        Dim strClosed As String = ClosedUrl() & "/"
         Using server As GopherServer = StartSite()
             OnUI(Sub()
                      frmMain.ParseAddressBar(server.Url & "/docs", True)
@@ -79,7 +74,7 @@ Public Class NavigationTests
     <Fact>
     Sub FollowedItemsOpenMenusTextAndDownloadsAndAreColouredVisited()
         Using server As GopherServer = StartSite()
-            Dim strSaved As String = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid.ToString & ".bin")
+            Dim strSaved As String = TempFile(".bin")
             OnUI(Sub()
                      For Each strItem As String In {"Typed", "Bare", "Docs"}
                          frmMain.ParseAddressBar(server.Url & "/", True)

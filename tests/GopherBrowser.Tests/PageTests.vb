@@ -3,10 +3,6 @@ Imports System.IO
 ''' <summary>Settings reset, copy, save, shortcut, print preview and closing (issue 7).</summary>
 Public Class PageTests
 
-    Function TempFile(strExtension As String) As String
-        Return Path.Combine(Path.GetTempPath(), Guid.NewGuid.ToString & strExtension)
-    End Function
-
     <Fact>
     Sub ResetSettingsRestoresTheDefaults()
         Using server As GopherServer = StartSite()

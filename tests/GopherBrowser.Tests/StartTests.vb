@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Net
 
 ''' <summary>Start: home page, command-line URL, help page, settings and window bounds (issue 2).</summary>
 Public Class StartTests
@@ -24,10 +23,7 @@ Public Class StartTests
 
     <Fact>
     Sub UnreachableHomePageShowsTheHelpPageWithItsVersion()
-        Dim closed As New Sockets.TcpListener(IPAddress.Loopback, 0)
-        closed.Start()
-        Dim strUrl As String = "gopher://127.0.0.1:" & DirectCast(closed.LocalEndpoint, IPEndPoint).Port
-        closed.Stop()
+        Dim strUrl As String = ClosedUrl()
         FreshStart(strUrl & "/", strUrl & "/7/search?")
         OnUI(Sub()
                  Using answer As New DialogAnswerer

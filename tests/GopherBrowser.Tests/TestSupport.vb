@@ -116,6 +116,20 @@ Module TestSupport
         ClickButton(frm, "Save")
     End Sub
 
+    ''' <summary>A new file name in the temp folder.</summary>
+    Function TempFile(strExtension As String) As String
+        Return Path.Combine(Path.GetTempPath(), Guid.NewGuid.ToString & strExtension)
+    End Function
+
+    ''' <summary>A gopher address on 127.0.0.1 where nothing listens.</summary>
+    Function ClosedUrl() As String
+        Dim listener As New TcpListener(IPAddress.Loopback, 0)
+        listener.Start()
+        Dim intPort As Integer = DirectCast(listener.LocalEndpoint, IPEndPoint).Port
+        listener.Stop()
+        Return "gopher://127.0.0.1:" & intPort
+    End Function
+
     ''' <summary>A gopher menu: the lines joined by CRLF and ended with ".".</summary>
     Function Menu(ParamArray arrLines() As String) As String
         Return String.Join(vbCrLf, arrLines) & vbCrLf & "." & vbCrLf

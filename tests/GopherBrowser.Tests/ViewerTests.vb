@@ -33,7 +33,7 @@ Public Class ViewerTests
     <Fact>
     Sub TextViewerWrapsCopiesAndSaves()
         Using server As GopherServer = StartSite()
-            Dim strSaved As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid.ToString & ".txt")
+            Dim strSaved As String = TempFile(".txt")
             OnUI(Sub()
                      Dim viewer As frmTextViewer = OpenReadMe(server)
                      viewer.ToolStripButton6.PerformClick()
@@ -53,9 +53,9 @@ Public Class ViewerTests
     <Fact>
     Sub ImageViewerScalesALargePictureTo80PercentOfTheScreenAndSavesIt()
         ' Named as the downloader names it: the display name, with a GUID in front, in a folder joined by "\".
-        Dim strFolder As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid.ToString)
+        Dim strFolder As String = TempFile("")
         Dim strPicture As String = strFolder & "\" & Guid.NewGuid.ToString & "_big.png"
-        Dim strSaved As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid.ToString & ".png")
+        Dim strSaved As String = TempFile(".png")
         Using bmp As New Bitmap(3000, 2000)
             bmp.Save(strPicture, Imaging.ImageFormat.Png)
         End Using
