@@ -22,6 +22,24 @@ Public Class StartTests
     End Sub
 
     <Fact>
+    Sub NewWindowStartsASecondBrowserProcess()
+        Using server As GopherServer = StartSite()
+            server.Requests.Clear()
+            OnUI(Sub() frmMain.NewWindowToolStripMenuItem.PerformClick())
+            For intWait = 1 To 300
+                If server.Requests.Contains("/") Then Exit For
+                Threading.Thread.Sleep(100)
+            Next
+            ' The program runs itself again with mono: here, the test assembly that holds its code.
+            Dim lstSecond As List(Of Process) = Process.GetProcesses.Where(Function(p) File.Exists("/proc/" & p.Id & "/cmdline") AndAlso
+                                                                               (File.ReadAllText("/proc/" & p.Id & "/cmdline") & ChrW(0)).Split(ChrW(0))(1) = GetType(frmMain).Assembly.Location).ToList
+            lstSecond.ForEach(Sub(p) p.Kill())
+            Assert.Single(lstSecond)
+            Assert.Contains("/", server.Requests)
+        End Using
+    End Sub
+
+    <Fact>
     Sub UnreachableHomePageShowsTheHelpPageWithItsVersion()
         Dim strUrl As String = ClosedUrl()
         FreshStart(strUrl & "/", strUrl & "/7/search?")
