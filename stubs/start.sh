@@ -18,7 +18,7 @@ fi
 socat TCP-LISTEN:7070,reuseaddr,fork,bind=127.0.0.1 \
   EXEC:"/usr/sbin/gophernicus -h localhost -p 7070 -r $site -nf"$as &
 server=$!
-trap 'kill $server' EXIT
+trap 'kill $server; [ -z "$as" ] || rm -rf "$site"' EXIT
 for i in $(seq 50); do (echo > /dev/tcp/127.0.0.1/7070) 2> /dev/null && break; sleep 0.1; done
 
 # Settings that point at the local site, written only where none are stored yet.
