@@ -98,6 +98,11 @@ Public Class NavigationTests
                      Assert.Equal(frmMain.lstMain.Font, viewer.TextBox1.Font)
                      Assert.Equal(frmMain.lstMain.BackColor, viewer.TextBox1.BackColor)
                      viewer.Close()
+                     frmMain.ParseAddressBar(server.Url & "/0/docs/sentence.txt", True)
+                     Pump()
+                     viewer = Application.OpenForms.OfType(Of frmTextViewer).Last
+                     Assert.Equal("It ends with a full stop." & vbCrLf, viewer.TextBox1.Text)
+                     viewer.Close()
 
                      Using answer As New DialogAnswerer
                          ClickItem(ItemIndex("Telnet"))
