@@ -66,7 +66,7 @@ Public Class frmDownloader
                         strTextLines = strTextLines.Replace(vbCrLf, vbLf)
                         strTextLines = strTextLines.Replace(vbLf, vbCrLf)
                         strTextLines = strTextLines.Replace(vbTab, "        ")
-                        If strTextLines.EndsWith(vbCrLf & "." & vbCrLf) Then
+                        If (vbCrLf & strTextLines).EndsWith(vbCrLf & "." & vbCrLf) Then
                             strTextLines = strTextLines.Substring(0, strTextLines.Length - 3)
                         End If
                         frmText.TextBox1.Text = strTextLines

@@ -103,6 +103,11 @@ Public Class NavigationTests
                      viewer = Application.OpenForms.OfType(Of frmTextViewer).Last
                      Assert.Equal("It ends with a full stop." & vbCrLf, viewer.TextBox1.Text)
                      viewer.Close()
+                     frmMain.ParseAddressBar(server.Url & "/0/docs/empty.txt", True)
+                     Pump()
+                     viewer = Application.OpenForms.OfType(Of frmTextViewer).Last
+                     Assert.Equal("", viewer.TextBox1.Text)
+                     viewer.Close()
 
                      Using answer As New DialogAnswerer
                          ClickItem(ItemIndex("Telnet"))

@@ -77,6 +77,8 @@ Module TestSupport
                 Return "Read me" & vbCrLf & "aaa" & vbCrLf & "." & vbCrLf
             Case "/docs/sentence.txt"
                 Return "It ends with a full stop." & vbLf
+            Case "/docs/empty.txt"
+                Return "." & vbCrLf
             Case "/images/picture"
                 Return "GIF89a" & ChrW(1) & ChrW(0) & ChrW(1) & ChrW(0) & ChrW(128) & New String(ChrW(0), 8) & "!" & ChrW(249) & ChrW(4) & New String(ChrW(0), 5) & "," & New String(ChrW(0), 4) & ChrW(1) & ChrW(0) & ChrW(1) & ChrW(0) & ChrW(0) & ChrW(2) & ChrW(2) & "D" & ChrW(1) & ChrW(0) & ";"
             Case "/files/sample.bin", "/sounds/clip"
