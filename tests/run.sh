@@ -1,5 +1,5 @@
 #!/bin/bash
-# Builds the program and runs its tests under Xvfb, with a throwaway HOME and registry so that
+# Builds the program and runs its tests under Xvfb, with a throwaway HOME, temp folder and registry so that
 # the user's own settings, bookmarks and gopher: handler are never touched.
 set -e
 cd "$(dirname "$0")/.."
@@ -9,5 +9,5 @@ dotnet build tests/GopherBrowser.Tests -nologo -v q
 scratch="$(mktemp -d /tmp/gopherbrowser-tests-XXXXXX)"
 trap 'rm -rf "$scratch"' EXIT
 mkdir -p "$scratch/home"
-HOME="$scratch/home" MONO_REGISTRY_PATH="$scratch/registry" DOTNET_CLI_HOME="$scratch" \
+TMPDIR="$scratch" HOME="$scratch/home" MONO_REGISTRY_PATH="$scratch/registry" DOTNET_CLI_HOME="$scratch" \
   timeout ${TEST_TIMEOUT:-1200} xvfb-run -a -s "-screen 0 1280x1024x24" dotnet test tests/GopherBrowser.Tests --no-build -nologo "$@"

@@ -17,7 +17,10 @@ Module TestSupport
     ''' <summary>Runs action on the UI thread and rethrows what it throws.</summary>
     Sub OnUI(action As Action)
         If uiHost Is Nothing Then
-            Environment.SetEnvironmentVariable("TEMP", Path.Combine(Environment.GetEnvironmentVariable("HOME"), "temp"))
+            ' Under Mono the program's downloads become files named "temp\~gopher\..." beside TEMP. They stay
+            ' out of the home folder, where the save dialogs open: Mono's file dialog can hang when Save is
+            ' clicked while it still makes thumbnails of the images it lists.
+            Environment.SetEnvironmentVariable("TEMP", Path.Combine(Path.GetTempPath(), "temp"))
             Dim ready As New ManualResetEvent(False)
             Dim uiThread As New Thread(Sub()
                                            uiHost = New Control
