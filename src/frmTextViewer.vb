@@ -33,7 +33,7 @@ Public Class frmTextViewer
     End Sub
 
     Private Sub CopySelectedToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopySelectedToolStripMenuItem.Click
-        Clipboard.SetText(TextBox1.SelectedText)
+        ToolStripButton5_Click(sender, e)
     End Sub
 
     Private Sub SaveAsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveAsToolStripMenuItem.Click

@@ -39,7 +39,7 @@ Public Class ViewerTests
                      viewer.ToolStripButton6.PerformClick()
                      Assert.True(viewer.TextBox1.WordWrap And viewer.WordWrapToolStripMenuItem.Checked)
                      Using answer As New DialogAnswerer(Sub(frm) SaveAs(frm, strSaved))
-                         viewer.ToolStripButton5.PerformClick()
+                         viewer.CopySelectedToolStripMenuItem.PerformClick()
                          viewer.ToolStripButton1.PerformClick()
                          Assert.Contains("Cannot Copy; No Text Selected", answer.Seen(0))
                          Assert.Contains("readme.txt", answer.Seen(1))
