@@ -122,6 +122,7 @@ Public Class frmDownloader
                                 IO.File.Move(Me.strTempFileName, strNewFile)
                             Catch exIO As Exception
                                 MsgBox(exIO.Message, MsgBoxStyle.Exclamation, Me.Text)
+                                Me.Close()
                                 Exit Sub
                             End Try
                             frmImage.Show()
@@ -202,18 +203,30 @@ Public Class frmDownloader
             Try
                 objOut = IO.File.Create(Me.strTempFileName)
             Catch exIO As Exception
+                MsgBox(exIO.Message, MsgBoxStyle.Exclamation, Me.Text)
+                objTCP.Close()
                 Return False
             End Try
 
             Dim intX As Integer = 9
             Do
+                ' Lets the window take a Cancel click while the file comes in.
+                Application.DoEvents()
                 If Me.blnCancel = True Then
                     'Stop Downloading...
                     Me.Close()
+                    Exit Do
                 End If
 
-                intDBytes = objNet.Read(sngByte, 0, intBufferSize)
-                objOut.Write(sngByte, 0, intDBytes)
+                Try
+                    intDBytes = objNet.Read(sngByte, 0, intBufferSize)
+                    objOut.Write(sngByte, 0, intDBytes)
+                Catch exIO As Exception
+                    MsgBox(exIO.Message, MsgBoxStyle.Exclamation, Me.Text)
+                    objTCP.Close()
+                    objOut.Close()
+                    Return False
+                End Try
                 If intDBytes = 0 Then Exit Do
                 intStream = intStream + intDBytes
                 intX = intX + 1
@@ -233,7 +246,8 @@ Public Class frmDownloader
             Me.Refresh()
         End If
 
-        Return True
+        ' A cancelled download is not a finished one.
+        Return Not Me.blnCancel
 
     End Function
 

@@ -4,6 +4,7 @@ Public Class frmImageViewer
     Private strSize As String = ""
     Private sngRatio As Single = 1
     Private Sub frmImageViewer_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        If PictureBox1.Image IsNot Nothing Then PictureBox1.Image.Dispose()
         Me.Dispose()
     End Sub
 
@@ -56,6 +57,7 @@ Public Class frmImageViewer
             End With
 
         Else
+            sngRatio = 1
             With PictureBox1
                 ' AutoSize sizes the box to the image once Image is set below, which replaces the
                 ' width and height set here.
@@ -75,11 +77,10 @@ Public Class frmImageViewer
         Dim sngPercent As Single
         Dim strPercent As String
         Dim strTitle As String
-        ' Int truncates, so a ratio of 0.756 shows as 75%. sngRatio is set only when the image is
-        ' scaled down, so images that fit show the ratio already held.
+        ' Int truncates, so a ratio of 0.756 shows as 75%. An image that fits is shown at 100%.
         sngPercent = Int(100 * sngRatio)
         strPercent = " @ " & sngPercent & "%"
-        strTitle = strDisplayFile.Substring(strFile.LastIndexOf("\") + 1) & " (" & strSize & "px " & strPercent & ")"
+        strTitle = strDisplayFile.Substring(strDisplayFile.LastIndexOf("\") + 1) & " (" & strSize & "px " & strPercent & ")"
         With Me
             ' The form is resized to match the picture box each time the box changes size.
             .SetClientSizeCore(PictureBox1.Width, PictureBox1.Height)
@@ -98,7 +99,7 @@ Public Class frmImageViewer
             .Filter = strExt.ToUpper & " files|*." & strExt
             .DefaultExt = strExt
             .InitialDirectory = My.Computer.FileSystem.SpecialDirectories.MyDocuments
-            .FileName = strDisplayFile.Substring(strFile.LastIndexOf("\") + 1)
+            .FileName = strDisplayFile.Substring(strDisplayFile.LastIndexOf("\") + 1)
             dResult = .ShowDialog()
         End With
         If dResult = Windows.Forms.DialogResult.OK Then

@@ -201,8 +201,9 @@ Public Class frmMain
         Me.lblStatusBarType.ForeColor = SystemColors.ControlDark
         ' String.Split here receives a one-character Char converted from vbCrLf, so it splits on
         ' CR only. Every piece after the first keeps a leading LF, which is why later code trims a
-        ' line before reading its type character.
-        arrMenuData = strMenuInfo.Split(vbCrLf)
+        ' line before reading its type character. Blank pieces are left out, as the list leaves them
+        ' out below, so that a row's index is also its line's index here.
+        arrMenuData = Array.FindAll(strMenuInfo.Split(vbCrLf), Function(strPiece) strPiece.Trim <> "")
         Me.lstMain.Clear()
         Dim strColText As String = "Text"
         Dim strColType As String = "Type"
@@ -390,6 +391,7 @@ Public Class frmMain
                     strLine = srStream.ReadLine
                 Catch ex As Exception
                     MsgBox("Connection Error: " & ex.Message & vbCrLf & vbCrLf & "Host: " & strServer & ":" & intPort.ToString, MsgBoxStyle.Exclamation, APP_TITLE)
+                    tcpClient.Close()
                     Return "ERROR"
                 End Try
                 ' In VB a string compared with Nothing also equals "", so blank menu lines count
@@ -410,9 +412,12 @@ Public Class frmMain
                     gRetVal &= strLine & vbCrLf
                 End If
 
+                ' Lets the window take a Stop click while the page comes in.
+                Application.DoEvents()
                 If blnDoStop = True Then blnKeepReading = False
             End While
 
+            tcpClient.Close()
             Return gRetVal
 
         Else
@@ -617,6 +622,8 @@ Public Class frmMain
         ' Recorded only when the method gets this far. A cancelled search or an unsupported "URL:"
         ' scheme for type 7 returns early and is not marked visited.
         Call AddVisitedLink(strServer & vbTab & intPort & vbTab & strRequest)
+        ' BuildListView looks a link up by its menu line's own fields, so those are recorded too.
+        Call AddVisitedLink(arrLink(2) & vbTab & arrLink(3) & vbTab & arrLink(1))
 
     End Sub
 
@@ -786,6 +793,9 @@ Public Class frmMain
             ' The search text is taken from the address box, not from strAddress, so the recursive
             ' call does not re-read its own argument.
             strText = strSettingsSearchPage & Me.txtAddress.Text.Trim.Replace("+", " ")
+            ' A search page not written as a gopher address is read as one, so the call below takes
+            ' the address branch and does not come back here.
+            If strText.ToLower.StartsWith("gopher://") = False Then strText = "gopher://" & strText
             ParseAddressBar(strText, True)
         End If
     End Sub
@@ -1004,15 +1014,15 @@ Public Class frmMain
         drMbResult = SaveFileDialog1.ShowDialog
         If drMbResult = DialogResult.OK Then
             Try
-                Dim srWriteFile As New StreamWriter(SaveFileDialog1.FileName)
-                ' A .txt name gets the cleaned text. Any other name, such as .gfr, gets the raw
-                ' menu lines unchanged.
-                If SaveFileDialog1.FileName.ToLower.EndsWith(".txt") Then
-                    srWriteFile.Write(BuildCleanMenu(strMenuData))
-                Else
-                    srWriteFile.Write(strMenuData)
-                End If
-                srWriteFile.Close()
+                Using srWriteFile As New StreamWriter(SaveFileDialog1.FileName)
+                    ' A .txt name gets the cleaned text. Any other name, such as .gfr, gets the raw
+                    ' menu lines unchanged.
+                    If SaveFileDialog1.FileName.ToLower.EndsWith(".txt") Then
+                        srWriteFile.Write(BuildCleanMenu(strMenuData))
+                    Else
+                        srWriteFile.Write(strMenuData)
+                    End If
+                End Using
             Catch ex As Exception
                 MsgBox("Cannot save to file." & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, APP_TITLE)
             End Try
@@ -1033,13 +1043,13 @@ Public Class frmMain
         drMbResult = SaveFileDialog1.ShowDialog
         If drMbResult = DialogResult.OK Then
             Try
-                Dim srWriteFile As New StreamWriter(SaveFileDialog1.FileName)
-                If SaveFileDialog1.FileName.ToLower.EndsWith(".url") Then
-                    srWriteFile.WriteLine("[InternetShortcut]")
-                    ' The address is written lower-cased, with spaces encoded as %20.
-                    srWriteFile.WriteLine("URL=" & txtAddress.Text.ToLower.Replace(" ", "%20"))
-                End If
-                srWriteFile.Close()
+                Using srWriteFile As New StreamWriter(SaveFileDialog1.FileName)
+                    If SaveFileDialog1.FileName.ToLower.EndsWith(".url") Then
+                        srWriteFile.WriteLine("[InternetShortcut]")
+                        ' The address is written lower-cased, with spaces encoded as %20.
+                        srWriteFile.WriteLine("URL=" & txtAddress.Text.ToLower.Replace(" ", "%20"))
+                    End If
+                End Using
             Catch ex As Exception
                 MsgBox("Cannot save to file." & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, APP_TITLE)
             End Try
@@ -1145,6 +1155,8 @@ Public Class frmMain
                 chars = 0
             End If
         End If
+        fnt.Dispose()
+        formatRange.Dispose()
     End Sub
 
     ''' <summary>
@@ -1398,6 +1410,8 @@ Public Class frmMain
         ' splits into exactly those two fields.
         Dim strAdd As String = frmAddBookmark.txtTitle.Text.Trim.Replace(vbTab, " ") & vbTab & frmAddBookmark.txtURL.Text.Trim
         Dim strBookmarks As String = Me.LoadBookmarkFile
+        ' A file that could not be read is left as it is rather than saved over.
+        If strBookmarks Is Nothing Then Exit Sub
         Dim arrBookmarks() As String
         arrBookmarks = Split(strBookmarks, vbNewLine)
         Dim blnAlreadyExists As Boolean = False
@@ -1438,7 +1452,7 @@ Public Class frmMain
     End Sub
 
     ''' <summary>
-    ''' Returns "" when the file does not exist, and also after showing a message on a read error.
+    ''' Returns "" when the file does not exist, and Nothing after showing a message on a read error.
     ''' </summary>
     Function LoadBookmarkFile() As String
         Dim strHoldString As String = ""
@@ -1452,6 +1466,7 @@ Public Class frmMain
             End Using
         Catch ex As Exception
             MsgBox("Error reading '" & strFilename & "'" & vbCrLf & ex.Message)
+            strHoldString = Nothing
         End Try
         Return strHoldString
     End Function

@@ -27,8 +27,10 @@ Public Class frmSettings
         Dim dblWidth1, dblWidth2 As Single
         ' In a fixed-width font, narrow and wide letters are equally wide, so "II" and "WW"
         ' measure the same. This only warns; the chosen font is kept.
-        dblWidth1 = CreateGraphics().MeasureString("II", objFont).Width
-        dblWidth2 = CreateGraphics().MeasureString("WW", objFont).Width
+        Using objGraphics As Graphics = CreateGraphics()
+            dblWidth1 = objGraphics.MeasureString("II", objFont).Width
+            dblWidth2 = objGraphics.MeasureString("WW", objFont).Width
+        End Using
         If dblWidth1 <> dblWidth2 Then
             MsgBox("'" & objFont.Name & "' may not be a fixed-width font. " & vbCrLf &
                    "If so, Menu Pages and Text Documents will not display correctly.",

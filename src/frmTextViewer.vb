@@ -63,10 +63,9 @@ Public Class frmTextViewer
         'if user picks an option other than "not saving", then save
         If dr = Windows.Forms.DialogResult.OK Then
             Try
-                Dim sw As System.IO.StreamWriter
-                sw = New System.IO.StreamWriter(SaveFileDialog1.FileName)
-                sw.Write(TextBox1.Text)
-                sw.Close()
+                Using sw As New System.IO.StreamWriter(SaveFileDialog1.FileName)
+                    sw.Write(TextBox1.Text)
+                End Using
             Catch ex As Exception
                 MsgBox("Cannot save to file." & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, Me.Text)
             End Try
@@ -170,6 +169,7 @@ Public Class frmTextViewer
                 ' If the page would end mid-word, step back to the last space or line feed so the
                 ' word moves whole to the next page.
                 If Not (TextBox1.Text.Substring(c + Chars, 1) = " ") And Not (TextBox1.Text.Substring(c + Chars, 1) = vbLf) Then
+                    Dim intFits As Integer = Chars
 
                     While Chars > 0
                         If TextBox1.Text.Substring(c + Chars, 1) = " " Or TextBox1.Text.Substring(c + Chars, 1) = vbLf Then Exit While
@@ -177,7 +177,9 @@ Public Class frmTextViewer
                     End While
 
                     ' This keeps the separator on the current page, so the next page does not
-                    ' start with it.
+                    ' start with it. A page with no space or line feed to break at is cut where it
+                    ' is full.
+                    If Chars = 0 Then Chars = Math.Max(intFits, 1) - 1
                     Chars = Chars + 1
                 End If
             End If
@@ -195,6 +197,8 @@ Public Class frmTextViewer
                 c = 0
             End If
         End If
+        fnt.Dispose()
+        fmt.Dispose()
     End Sub
 
     Private Sub PrintPreviewToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrintPreviewToolStripMenuItem.Click
@@ -384,7 +388,7 @@ Public Class frmTextViewer
             If intFound >= 0 Then
                 blnFoundOne = True
                 ' For text "abcabc" and search "bc", this builds "1:2;4:2;".
-                strMatches &= intFound.ToString & ":" & ToolStripTextBox1.Text.Length.ToString & ";"
+                strMatches &= intFound.ToString & ":" & strSearchFor.Length.ToString & ";"
                 intLastFound = intFound + 1
                 intSearchTotal += 1
             End If

@@ -51,6 +51,16 @@ Public Class BookmarkTests
                      AddBookmark(New String("A"c, 80))
                      AddBookmark("Again", strButton:="Cancel")
                      Assert.Equal(strSaved, frmMain.LoadBookmarkFile)
+
+                     ' A bookmark file that cannot be read is not saved over.
+                     Dim strFile As String = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\GopherBrowser.bmk"
+                     Using answer As New DialogAnswerer(Sub(frm) If frm Is frmAddBookmark Then ClickButton(frm, "Add"))
+                         Using lock As New IO.FileStream(strFile, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.Write)
+                             frmMain.BookmarksToolStripMenuItem.DropDownItems(0).PerformClick()
+                         End Using
+                         Assert.Contains("Error reading", answer.Seen.Last)
+                     End Using
+                     Assert.Equal(strSaved, frmMain.LoadBookmarkFile)
                  End Sub)
         End Using
     End Sub

@@ -68,6 +68,42 @@ Public Class NavigationTests
                          Assert.Equal(intRequests + 1, server.Requests.Count)
                      End Using
                  End Sub)
+
+            ' A search page that is no address (no "/", "." or gopher://) is tried as a host. The
+            ' test host's first argument, "--port", is searched for at the start.
+            FreshStart(server.Url & "/", "search?")
+            OnUI(Sub()
+                     Using answer As New DialogAnswerer
+                         frmMain.Show()
+                         frmMain.txtAddress.Text = "holes"
+                         frmMain.btnNav.PerformClick()
+                         Assert.Contains("Host: search?holes:70", answer.Seen.Last)
+                     End Using
+                 End Sub)
+        End Using
+    End Sub
+
+    <Fact>
+    Sub StopEndsASlowPageAndCancelEndsASlowDownload()
+        Dim strPage As String = Menu(Enumerable.Range(1, 200).Select(Function(i) "iLine " & i).ToArray)
+        Using server As GopherServer = StartSite(), slow As New GopherServer(Function(s) strPage) With {.Pause = 50}
+            Dim strSaved As String = TempFile(".bin")
+            OnUI(Sub()
+                     Using tmrStop As New Windows.Forms.Timer With {.Interval = 300}
+                         AddHandler tmrStop.Tick, Sub() frmMain.btnNav.PerformClick()
+                         tmrStop.Start()
+                         frmMain.ParseAddressBar(slow.Url & "/", True)
+                     End Using
+                     Assert.InRange(frmMain.lstMain.Items.Count, 1, 199)
+
+                     Using tmrCancel As New Windows.Forms.Timer With {.Interval = 300}, answer As New DialogAnswerer(Sub(frm) SaveAs(frm, strSaved))
+                         AddHandler tmrCancel.Tick, Sub() Application.OpenForms.OfType(Of frmDownloader).ToList.ForEach(Sub(frm) frm.Button1.PerformClick())
+                         tmrCancel.Start()
+                         frmMain.DownloadFile("127.0.0.1", slow.Port, "/", "9")
+                         Assert.Single(answer.Seen)
+                     End Using
+                     Assert.True(New IO.FileInfo(strSaved).Length < strPage.Length)
+                 End Sub)
         End Using
     End Sub
 

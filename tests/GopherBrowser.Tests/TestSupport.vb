@@ -71,7 +71,7 @@ Module TestSupport
         Return server
     End Function
 
-    ''' <summary>A small site: a home menu, a submenu, text, a picture, a binary file and a search.</summary>
+    ''' <summary>A small site: a home menu with a blank line, a submenu, text, a picture, a binary file and a search.</summary>
     Function Site(strSelector As String) As String
         Select Case strSelector
             Case "/docs"
@@ -82,6 +82,8 @@ Module TestSupport
                 Return "It ends with a full stop." & vbLf
             Case "/docs/empty.txt"
                 Return "." & vbCrLf
+            Case "/docs/run.txt"
+                Return New String("x"c, 10000) & vbCrLf
             Case "/images/picture"
                 Return "GIF89a" & ChrW(1) & ChrW(0) & ChrW(1) & ChrW(0) & ChrW(128) & New String(ChrW(0), 8) & "!" & ChrW(249) & ChrW(4) & New String(ChrW(0), 5) & "," & New String(ChrW(0), 4) & ChrW(1) & ChrW(0) & ChrW(1) & ChrW(0) & ChrW(0) & ChrW(2) & ChrW(2) & "D" & ChrW(1) & ChrW(0) & ";"
             Case "/files/sample.bin", "/sounds/clip"
@@ -93,7 +95,7 @@ Module TestSupport
         Return Menu("iWelcome home", Item("1Docs", "/docs"), Item("0Read me", "/docs/readme.txt"), Item("gPicture", "/images/picture"),
                     Item("9Binary", "/files/sample.bin"), Item("7Search", "/search"), Item("1Plus", "/plus"), Item("3Error", "/err"),
                     "8Telnet" & vbTab & "guest" & vbTab & "127.0.0.1" & vbTab & "23", "hWeb" & vbTab & "URL:http://example.org/" & vbTab & "127.0.0.1" & vbTab & "{PORT}",
-                    Item("1Typed", "/1/docs"), Item("1Bare", "docs"))
+                    Item("1Typed", "/1/docs"), "", Item("1Bare", "docs"))
     End Function
 
     ''' <summary>A menu line for this server: type and text, selector, and an optional Gopher+ field.</summary>
@@ -222,13 +224,15 @@ End Class
 
 ''' <summary>
 ''' A gopher server on 127.0.0.1 with a free port. Each connection's selector line is recorded and
-''' answered with what the pages function returns for it (a string of bytes 0 to 255).
+''' answered with what the pages function returns for it (a string of bytes 0 to 255): at once, or
+''' with Pause set, 64 bytes at a time with that many milliseconds between them.
 ''' </summary>
 Class GopherServer
     Implements IDisposable
 
     Public ReadOnly Requests As New List(Of String)
     Public ReadOnly Port As Integer
+    Public Pause As Integer = 0
     Private ReadOnly listener As New TcpListener(IPAddress.Loopback, 0)
     Private ReadOnly pages As Func(Of String, String)
 
@@ -256,7 +260,15 @@ Class GopherServer
                         Requests.Add(strSelector)
                     End SyncLock
                     Dim bytAnswer() As Byte = Text.Encoding.GetEncoding(28591).GetBytes(pages(strSelector).Replace("{PORT}", Port.ToString))
-                    stream.Write(bytAnswer, 0, bytAnswer.Length)
+                    Dim intChunk As Integer = If(Pause = 0, Math.Max(bytAnswer.Length, 1), 64)
+                    Try
+                        For intAt As Integer = 0 To bytAnswer.Length - 1 Step intChunk
+                            stream.Write(bytAnswer, intAt, Math.Min(intChunk, bytAnswer.Length - intAt))
+                            Thread.Sleep(Pause)
+                        Next
+                    Catch ex As IOException
+                        ' The client closed the connection before the whole answer was sent.
+                    End Try
                 End Using
             Loop
         Catch ex As SocketException

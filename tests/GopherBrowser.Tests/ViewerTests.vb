@@ -51,6 +51,27 @@ Public Class ViewerTests
     End Sub
 
     <Fact>
+    Sub TextViewerPrintsAWrappedLineWithoutBreaksAPageFullAtATime()
+        Using server As GopherServer = StartSite()
+            OnUI(Sub()
+                     frmMain.ParseAddressBar(server.Url & "/0/docs/run.txt", True)
+                     Pump()
+                     Dim viewer As frmTextViewer = Application.OpenForms.OfType(Of frmTextViewer).Last
+                     viewer.ToolStripButton6.PerformClick()
+                     Dim intPages As Integer = 0
+                     AddHandler viewer.PrintDocument1.PrintPage, Sub(sender, e)
+                                                                     intPages += 1
+                                                                     e.Cancel = intPages = 10
+                                                                 End Sub
+                     viewer.PrintDocument1.PrintController = New Drawing.Printing.PreviewPrintController
+                     viewer.PrintDocument1.Print()
+                     Assert.InRange(intPages, 2, 5)
+                     viewer.Close()
+                 End Sub)
+        End Using
+    End Sub
+
+    <Fact>
     Sub ImageViewerScalesALargePictureTo80PercentOfTheScreenAndSavesIt()
         ' Named as the downloader names it: the display name, with a GUID in front, in a folder joined by "\".
         Dim strFolder As String = TempFile("")
