@@ -1,4 +1,4 @@
-''' <summary>Bookmarks: add, its rules, the menu and manage (issue 4).</summary>
+''' <summary>Bookmarks: add, its rules, the menu and manage.</summary>
 Public Class BookmarkTests
 
     ''' <summary>Adds a bookmark through the menu and returns the title that the dialog proposed.</summary>

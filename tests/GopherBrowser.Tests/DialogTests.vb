@@ -1,6 +1,6 @@
 Imports System.IO
 
-''' <summary>Link details, About, the default-client check and the log (issue 3).</summary>
+''' <summary>Link details, About, the default-client check and the log.</summary>
 Public Class DialogTests
 
     <Fact>

@@ -1,4 +1,4 @@
-''' <summary>Opening addresses, searching, following and hovering items, and history (issue 7).</summary>
+''' <summary>Opening addresses, searching, following and hovering items, and history.</summary>
 Public Class NavigationTests
 
     <Fact>

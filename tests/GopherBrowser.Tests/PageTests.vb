@@ -1,6 +1,6 @@
 Imports System.IO
 
-''' <summary>Settings reset, copy, save, shortcut, print preview and closing (issue 7).</summary>
+''' <summary>Settings reset, copy, save, shortcut, print preview and closing.</summary>
 Public Class PageTests
 
     <Fact>

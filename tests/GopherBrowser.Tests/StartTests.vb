@@ -1,6 +1,6 @@
 Imports System.IO
 
-''' <summary>Start: home page, command-line URL, help page, settings and window bounds (issue 2).</summary>
+''' <summary>Start: home page, command-line URL, help page, settings and window bounds.</summary>
 Public Class StartTests
 
     <Fact>

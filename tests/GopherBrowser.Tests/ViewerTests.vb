@@ -1,6 +1,6 @@
 Imports System.IO
 
-''' <summary>The text viewer and the image viewer (issue 7).</summary>
+''' <summary>The text viewer and the image viewer.</summary>
 Public Class ViewerTests
 
     Private Function OpenReadMe(server As GopherServer) As frmTextViewer

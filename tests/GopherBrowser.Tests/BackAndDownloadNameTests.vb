@@ -1,7 +1,7 @@
 Imports System.IO
 
-''' <summary>Go Back a Page (Ctrl+B) and the naming of extensionless downloads (issue 6).</summary>
-Public Class SlipTests
+''' <summary>Go Back a Page (Ctrl+B) and the naming of extensionless downloads.</summary>
+Public Class BackAndDownloadNameTests
 
     <Fact>
     Sub GoBackMenuItemGoesToThePreviousPage()
